@@ -1,0 +1,79 @@
+Public Class DressUpForm
+
+    Sub New()
+        InitializeComponent()
+        Me.ShowInTaskbar = False
+
+        ' Tags must stay below 16 to fit one nibble.
+        RedPanel.Tag = 5
+        PurplePanel.Tag = 4
+        BluePanel.Tag = 2
+        GreenPanel.Tag = 3
+        YellowPanel.Tag = 6
+        OrangePanel.Tag = 8
+        BrownPanel.Tag = 7
+        BlackPanel.Tag = 10
+        GrayPanel.Tag = 11
+        SilverPanel.Tag = 9
+        WhitePanel.Tag = 12
+        PinkPanel.Tag = 13
+        ImagePanel.Tag = 0
+
+    End Sub
+
+
+    Private Sub RedPanel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RedPanel.Click, YellowPanel.Click, OrangePanel.Click, BlackPanel.Click, BrownPanel.Click, SilverPanel.Click, WhitePanel.Click, GreenPanel.Click, BluePanel.Click, PurplePanel.Click, GrayPanel.Click, PinkPanel.Click, ImagePanel.Click
+
+        cliqueBoxColor(sender)
+
+
+    End Sub
+
+    Sub DressUpForm_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+        Me.Close()
+    End Sub
+
+    Public Sub cliqueBoxColor(ByVal sender As Object)
+
+
+        Dim pos As Integer = im.activeAddr
+
+        If im.activeNCol = 0 Then
+
+            ' activeNCol picks a nibble: 0 and 1 are the low and high halves of activeAddr, 2 and
+            ' 3 those of activeAddr+1, and the mask keeps the other half. E.g. byte 0x3A, slot 1,
+            ' tag 5 gives 0x5A.
+            im.gwpt.WriteInt8(im.activeAddr, CByte(sender.Tag Or (im.gwpt.ReadInt8(im.activeAddr) And 240)))
+
+        End If
+
+
+        If im.activeNCol = 1 Then
+
+            im.gwpt.WriteInt8(im.activeAddr, CByte(sender.Tag << 4 Or (im.gwpt.ReadInt8(im.activeAddr) And 15)))
+
+        End If
+
+        If im.activeNCol = 2 Then
+
+            im.gwpt.WriteInt8(im.activeAddr + 1, CByte(sender.Tag Or (im.gwpt.ReadInt8(im.activeAddr + 1) And 240)))
+
+        End If
+
+
+        If im.activeNCol = 3 Then
+
+            im.gwpt.WriteInt8(im.activeAddr + 1, CByte(sender.Tag << 4 Or (im.gwpt.ReadInt8(im.activeAddr + 1) And 15)))
+
+        End If
+
+
+        ' Any other activeNCol writes nothing but still refreshes and closes.
+        im.accDisp(im.activePosItem)
+
+
+        Me.Close()
+
+    End Sub
+
+End Class
