@@ -36,40 +36,40 @@ Public Class DressUpForm
     Public Sub cliqueBoxColor(ByVal sender As Object)
 
 
-        Dim pos As Integer = im.activeAddr
+        Dim pos As Integer = My.Forms.Form1.activeAddr
 
-        If im.activeNCol = 0 Then
+        If My.Forms.Form1.activeNCol = 0 Then
 
             ' activeNCol picks a nibble: 0 and 1 are the low and high halves of activeAddr, 2 and
             ' 3 those of activeAddr+1, and the mask keeps the other half. E.g. byte 0x3A, slot 1,
             ' tag 5 gives 0x5A.
-            im.gwpt.WriteInt8(im.activeAddr, CByte(sender.Tag Or (im.gwpt.ReadInt8(im.activeAddr) And 240)))
+            My.Forms.Form1.ProcessTools.WriteInt8(My.Forms.Form1.activeAddr, CByte(sender.Tag Or (My.Forms.Form1.ProcessTools.ReadInt8(My.Forms.Form1.activeAddr) And 240)))
 
         End If
 
 
-        If im.activeNCol = 1 Then
+        If My.Forms.Form1.activeNCol = 1 Then
 
-            im.gwpt.WriteInt8(im.activeAddr, CByte(sender.Tag << 4 Or (im.gwpt.ReadInt8(im.activeAddr) And 15)))
-
-        End If
-
-        If im.activeNCol = 2 Then
-
-            im.gwpt.WriteInt8(im.activeAddr + 1, CByte(sender.Tag Or (im.gwpt.ReadInt8(im.activeAddr + 1) And 240)))
+            My.Forms.Form1.ProcessTools.WriteInt8(My.Forms.Form1.activeAddr, CByte(sender.Tag << 4 Or (My.Forms.Form1.ProcessTools.ReadInt8(My.Forms.Form1.activeAddr) And 15)))
 
         End If
 
+        If My.Forms.Form1.activeNCol = 2 Then
 
-        If im.activeNCol = 3 Then
+            My.Forms.Form1.ProcessTools.WriteInt8(My.Forms.Form1.activeAddr + 1, CByte(sender.Tag Or (My.Forms.Form1.ProcessTools.ReadInt8(My.Forms.Form1.activeAddr + 1) And 240)))
 
-            im.gwpt.WriteInt8(im.activeAddr + 1, CByte(sender.Tag << 4 Or (im.gwpt.ReadInt8(im.activeAddr + 1) And 15)))
+        End If
+
+
+        If My.Forms.Form1.activeNCol = 3 Then
+
+            My.Forms.Form1.ProcessTools.WriteInt8(My.Forms.Form1.activeAddr + 1, CByte(sender.Tag << 4 Or (My.Forms.Form1.ProcessTools.ReadInt8(My.Forms.Form1.activeAddr + 1) And 15)))
 
         End If
 
 
         ' Any other activeNCol writes nothing but still refreshes and closes.
-        im.accDisp(im.activePosItem)
+        My.Forms.Form1.accDisp(My.Forms.Form1.activePosItem)
 
 
         Me.Close()

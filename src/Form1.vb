@@ -379,17 +379,17 @@ Public Class Form1
         activeAddr = addr
         activeNCol = nCol
         activePosItem = posItem
-        AppHost.Forms.PaletteForm.Visible = False
+        My.Forms.DressUpForm.Visible = False
         ' The cell's client position plus the form's screen position. For example, a cell at
         ' (172,47) on a form at (100,100) gives (272,147).
-        AppHost.Forms.PaletteForm.Left = sender.Location.X + Location.X
-        AppHost.Forms.PaletteForm.Top = sender.Location.Y + Location.Y
-        AppHost.Forms.PaletteForm.Show()
+        My.Forms.DressUpForm.Left = sender.Location.X + Location.X
+        My.Forms.DressUpForm.Top = sender.Location.Y + Location.Y
+        My.Forms.DressUpForm.Show()
         ' Set again after Show because the first Show applies the form's StartPosition and can
         ' move it away from the values set above.
-        AppHost.Forms.PaletteForm.Left = sender.Location.X + Location.X
-        AppHost.Forms.PaletteForm.Top = sender.Location.Y + Location.Y
-        AppHost.Forms.PaletteForm.Visible = True
+        My.Forms.DressUpForm.Left = sender.Location.X + Location.X
+        My.Forms.DressUpForm.Top = sender.Location.Y + Location.Y
+        My.Forms.DressUpForm.Visible = True
     End Sub
 
 #End Region
