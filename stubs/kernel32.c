@@ -25,7 +25,7 @@ static unsigned char *pages(unsigned char *m) { return m + GW_SIZE; }
 /* Whether n bytes from address are the game's memory: inside it, and in the block area only
    where a block is reserved. */
 static int inside(unsigned char *m, uint32_t address, uint32_t n) {
-    if (m == NULL || n == 0 || address < GW_BASE || address - GW_BASE > GW_SIZE - n)
+    if (m == NULL || n == 0 || n > GW_SIZE || address < GW_BASE || address - GW_BASE > GW_SIZE - n)
         return 0;
     for (uint32_t p = address / GW_PAGE; p <= (address + n - 1) / GW_PAGE; p++)
         if (p >= GW_BLOCKS / GW_PAGE && p < GW_BLOCKS / GW_PAGE + GW_PAGES &&
