@@ -30,7 +30,8 @@ Public Class DressUpForm
     End Sub
 
     Sub DressUpForm_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
-        Me.Close()
+        ' The form also sees a leave when the pointer moves from its border onto the palette panel.
+        If Not Bounds.Contains(MousePosition) Then Me.Close()
     End Sub
 
     Public Sub cliqueBoxColor(ByVal sender As Object)

@@ -78,6 +78,21 @@ Public Class DressUpTests
     End Sub
 
     <Fact>
+    Public Sub ThePaletteClosesOnlyWhenThePointerLeavesIt()
+        Start(1)
+        Raise(form.ColorCell1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Dim palette As DressUpForm = GwDressUp.My.MyProject.Forms.DressUpForm
+        ' From the border onto the palette panel: the pointer is still over the form.
+        palette.Location = Control.MousePosition - New Size(5, 5)
+        Raise(palette, "OnMouseLeave", EventArgs.Empty)
+        Assert.True(palette.Visible)
+
+        palette.Location = Control.MousePosition + New Size(5, 5)
+        Raise(palette, "OnMouseLeave", EventArgs.Empty)
+        Assert.True(palette.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub NoDyeOnASlotWithoutDyeSendsNoRequest()
         Start(1)
         Raise(form.ColorCell17, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
