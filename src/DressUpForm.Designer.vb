@@ -131,7 +131,7 @@ Partial Class DressUpForm
         '
         'ImagePanel
         '
-        Me.ImagePanel.BackgroundImage = Resources2.tst
+        Me.ImagePanel.BackgroundImage = My.Resources.Resources.tst
         Me.ImagePanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImagePanel.Location = New System.Drawing.Point(128, 28)
         Me.ImagePanel.Name = "Panel1"

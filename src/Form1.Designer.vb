@@ -290,7 +290,7 @@ Partial Class Form1
         '
         'BackgroundPanel
         '
-        Me.BackgroundPanel.BackgroundImage = CType(Resources2.NoDyeImage, System.Drawing.Image)
+        Me.BackgroundPanel.BackgroundImage = My.Resources.Resources.NoDyeImage
         Me.BackgroundPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.BackgroundPanel.Location = New System.Drawing.Point(340, 223)
         Me.BackgroundPanel.Name = "BackgroundPanel"
