@@ -44,7 +44,7 @@ Partial Class DressUpForm
         Me.GreenPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.GreenPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.GreenPanel.Location = New System.Drawing.Point(78, 3)
-        Me.GreenPanel.Name = "Panel8"
+        Me.GreenPanel.Name = "GreenPanel"
         Me.GreenPanel.Size = New System.Drawing.Size(22, 22)
         Me.GreenPanel.TabIndex = 8
         '
@@ -53,7 +53,7 @@ Partial Class DressUpForm
         Me.BluePanel.BackColor = System.Drawing.Color.Blue
         Me.BluePanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.BluePanel.Location = New System.Drawing.Point(53, 3)
-        Me.BluePanel.Name = "Panel7"
+        Me.BluePanel.Name = "BluePanel"
         Me.BluePanel.Size = New System.Drawing.Size(22, 22)
         Me.BluePanel.TabIndex = 10
         '
@@ -62,7 +62,7 @@ Partial Class DressUpForm
         Me.PurplePanel.BackColor = System.Drawing.Color.Purple
         Me.PurplePanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PurplePanel.Location = New System.Drawing.Point(28, 3)
-        Me.PurplePanel.Name = "Panel6"
+        Me.PurplePanel.Name = "PurplePanel"
         Me.PurplePanel.Size = New System.Drawing.Size(22, 22)
         Me.PurplePanel.TabIndex = 9
         '
@@ -71,7 +71,7 @@ Partial Class DressUpForm
         Me.RedPanel.BackColor = System.Drawing.Color.Red
         Me.RedPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.RedPanel.Location = New System.Drawing.Point(3, 3)
-        Me.RedPanel.Name = "Panel5"
+        Me.RedPanel.Name = "RedPanel"
         Me.RedPanel.Size = New System.Drawing.Size(22, 22)
         Me.RedPanel.TabIndex = 7
         '
@@ -80,7 +80,7 @@ Partial Class DressUpForm
         Me.BlackPanel.BackColor = System.Drawing.Color.Black
         Me.BlackPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.BlackPanel.Location = New System.Drawing.Point(3, 28)
-        Me.BlackPanel.Name = "Panel12"
+        Me.BlackPanel.Name = "BlackPanel"
         Me.BlackPanel.Size = New System.Drawing.Size(22, 22)
         Me.BlackPanel.TabIndex = 8
         '
@@ -89,7 +89,7 @@ Partial Class DressUpForm
         Me.BrownPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.BrownPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.BrownPanel.Location = New System.Drawing.Point(153, 3)
-        Me.BrownPanel.Name = "Panel11"
+        Me.BrownPanel.Name = "BrownPanel"
         Me.BrownPanel.Size = New System.Drawing.Size(22, 22)
         Me.BrownPanel.TabIndex = 10
         '
@@ -98,7 +98,7 @@ Partial Class DressUpForm
         Me.OrangePanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.OrangePanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.OrangePanel.Location = New System.Drawing.Point(128, 3)
-        Me.OrangePanel.Name = "Panel13"
+        Me.OrangePanel.Name = "OrangePanel"
         Me.OrangePanel.Size = New System.Drawing.Size(22, 22)
         Me.OrangePanel.TabIndex = 9
         '
@@ -107,7 +107,7 @@ Partial Class DressUpForm
         Me.YellowPanel.BackColor = System.Drawing.Color.Yellow
         Me.YellowPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.YellowPanel.Location = New System.Drawing.Point(103, 3)
-        Me.YellowPanel.Name = "Panel14"
+        Me.YellowPanel.Name = "YellowPanel"
         Me.YellowPanel.Size = New System.Drawing.Size(22, 22)
         Me.YellowPanel.TabIndex = 7
         '
@@ -116,7 +116,7 @@ Partial Class DressUpForm
         Me.WhitePanel.BackColor = System.Drawing.Color.White
         Me.WhitePanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.WhitePanel.Location = New System.Drawing.Point(78, 28)
-        Me.WhitePanel.Name = "Panel9"
+        Me.WhitePanel.Name = "WhitePanel"
         Me.WhitePanel.Size = New System.Drawing.Size(22, 22)
         Me.WhitePanel.TabIndex = 12
         '
@@ -125,7 +125,7 @@ Partial Class DressUpForm
         Me.SilverPanel.BackColor = System.Drawing.Color.Silver
         Me.SilverPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.SilverPanel.Location = New System.Drawing.Point(53, 28)
-        Me.SilverPanel.Name = "Panel10"
+        Me.SilverPanel.Name = "SilverPanel"
         Me.SilverPanel.Size = New System.Drawing.Size(22, 22)
         Me.SilverPanel.TabIndex = 15
         '
@@ -134,7 +134,7 @@ Partial Class DressUpForm
         Me.ImagePanel.BackgroundImage = My.Resources.Resources.tst
         Me.ImagePanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ImagePanel.Location = New System.Drawing.Point(128, 28)
-        Me.ImagePanel.Name = "Panel1"
+        Me.ImagePanel.Name = "ImagePanel"
         Me.ImagePanel.Size = New System.Drawing.Size(22, 22)
         Me.ImagePanel.TabIndex = 13
         '
@@ -143,7 +143,7 @@ Partial Class DressUpForm
         Me.PinkPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.PinkPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PinkPanel.Location = New System.Drawing.Point(103, 28)
-        Me.PinkPanel.Name = "Panel4"
+        Me.PinkPanel.Name = "PinkPanel"
         Me.PinkPanel.Size = New System.Drawing.Size(22, 22)
         Me.PinkPanel.TabIndex = 11
         '
@@ -152,7 +152,7 @@ Partial Class DressUpForm
         Me.GrayPanel.BackColor = System.Drawing.Color.Gray
         Me.GrayPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.GrayPanel.Location = New System.Drawing.Point(28, 28)
-        Me.GrayPanel.Name = "Panel3"
+        Me.GrayPanel.Name = "GrayPanel"
         Me.GrayPanel.Size = New System.Drawing.Size(22, 22)
         Me.GrayPanel.TabIndex = 14
         '
@@ -173,7 +173,7 @@ Partial Class DressUpForm
         Me.PalettePanel.Controls.Add(Me.BlackPanel)
         Me.PalettePanel.Controls.Add(Me.GreenPanel)
         Me.PalettePanel.Location = New System.Drawing.Point(1, 1)
-        Me.PalettePanel.Name = "Panel2"
+        Me.PalettePanel.Name = "PalettePanel"
         Me.PalettePanel.Size = New System.Drawing.Size(182, 55)
         Me.PalettePanel.TabIndex = 16
         '

@@ -22,22 +22,20 @@ Public Class DressUpForm
     End Sub
 
 
-    Private Sub RedPanel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RedPanel.Click, YellowPanel.Click, OrangePanel.Click, BlackPanel.Click, BrownPanel.Click, SilverPanel.Click, WhitePanel.Click, GreenPanel.Click, BluePanel.Click, PurplePanel.Click, GrayPanel.Click, PinkPanel.Click, ImagePanel.Click
+    Private Sub ColorPanel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RedPanel.Click, YellowPanel.Click, OrangePanel.Click, BlackPanel.Click, BrownPanel.Click, SilverPanel.Click, WhitePanel.Click, GreenPanel.Click, BluePanel.Click, PurplePanel.Click, GrayPanel.Click, PinkPanel.Click, ImagePanel.Click
 
         cliqueBoxColor(sender)
 
 
     End Sub
 
-    Sub DressUpForm_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+    Sub DressUpForm_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
         ' The form also sees a leave when the pointer moves from its border onto the palette panel.
         If Not Bounds.Contains(MousePosition) Then Me.Close()
     End Sub
 
     Public Sub cliqueBoxColor(ByVal sender As Object)
 
-
-        Dim pos As Integer = My.Forms.Form1.activeAddr
 
         If My.Forms.Form1.activeNCol = 0 Then
 
