@@ -2,7 +2,7 @@ Public Class Form1
 
 #Region "declarations"
     Public ProcessTools As New GwProcessTools
-    Dim fillingClasses As RecordTable
+    Dim armures As RecordTable
     Dim targetAddr As Integer = 0
     ''' <summary>
     ''' The last profession seen, so that proffChanged runs only when it changes.
@@ -13,13 +13,12 @@ Public Class Form1
     ''' </summary>
     Dim id As Integer
     ''' <summary>
-    ''' True while a character with a nonzero profession is loaded, meaning the controls are
-    ''' unlocked.
+    ''' True while a character with a nonzero profession is loaded and the controls are unlocked.
     ''' </summary>
-    Dim firstRun As Boolean = False
+    Dim unlocked As Boolean = False
     Public activeBox As New Panel
     Public activeAddr, activeNCol, activePosItem As Integer
-    Dim plop As Layout
+    Dim display As Layout
 #End Region
 
 #Region "main loop"
@@ -40,17 +39,17 @@ Public Class Form1
             proffChanged()
         End If
 
-        ' The firstRun flag makes unlock and lock fire once per transition between no profession
+        ' The unlocked flag makes unlock and lock fire once per transition between no profession
         ' (0) and a profession, rather than on every tick.
-        If firstRun = False Then
+        If unlocked = False Then
             If Not getProf = 0 Then
-                firstRun = True
+                unlocked = True
                 unlock()
             End If
         End If
-        If firstRun = True Then
+        If unlocked = True Then
             If getProf = 0 Then
-                firstRun = False
+                unlocked = False
                 lock()
             End If
         End If
@@ -165,19 +164,19 @@ Public Class Form1
                 ' current player id, the slot number and the level byte stored just before the dye
                 ' word.
                 If ProcessTools.ReadInt16(getAddr1) Then _
-                    plop.ShowPart(ProcessTools.ReadInt16(getAddr1), ProcessTools.GetMyId(), 1, ProcessTools.ReadInt8(getAddr1 - 1))
+                    display.ShowPart(ProcessTools.ReadInt16(getAddr1), ProcessTools.GetMyId(), 1, ProcessTools.ReadInt8(getAddr1 - 1))
             Case 2
                 If ProcessTools.ReadInt16(getAddr2) Then _
-                        plop.ShowPart(ProcessTools.ReadInt16(getAddr2), ProcessTools.GetMyId(), 2, ProcessTools.ReadInt8(getAddr2 - 1))
+                        display.ShowPart(ProcessTools.ReadInt16(getAddr2), ProcessTools.GetMyId(), 2, ProcessTools.ReadInt8(getAddr2 - 1))
             Case 3
                 If ProcessTools.ReadInt16(getAddr3) Then _
-                    plop.ShowPart(ProcessTools.ReadInt16(getAddr3), ProcessTools.GetMyId(), 3, ProcessTools.ReadInt8(getAddr3 - 1))
+                    display.ShowPart(ProcessTools.ReadInt16(getAddr3), ProcessTools.GetMyId(), 3, ProcessTools.ReadInt8(getAddr3 - 1))
             Case 4
                 If ProcessTools.ReadInt16(getAddr4) Then _
-                    plop.ShowPart(ProcessTools.ReadInt16(getAddr4), ProcessTools.GetMyId(), 4, ProcessTools.ReadInt8(getAddr4 - 1))
+                    display.ShowPart(ProcessTools.ReadInt16(getAddr4), ProcessTools.GetMyId(), 4, ProcessTools.ReadInt8(getAddr4 - 1))
             Case 5
                 If ProcessTools.ReadInt16(getAddr5) Then _
-                    plop.ShowPart(ProcessTools.ReadInt16(getAddr5), ProcessTools.GetMyId(), 5, ProcessTools.ReadInt8(getAddr5 - 1))
+                    display.ShowPart(ProcessTools.ReadInt16(getAddr5), ProcessTools.GetMyId(), 5, ProcessTools.ReadInt8(getAddr5 - 1))
         End Select
     End Sub
 
@@ -538,8 +537,8 @@ Public Class Form1
 #Region "loadListArm"
 
     Public Sub loadListArm()
-        fillingClasses = New RecordTable
-        fillingClasses.LoadProfession(getProf)
+        armures = New RecordTable
+        armures.LoadProfession(getProf)
 
         PartComboBox1.Items.Clear()
         PartComboBox2.Items.Clear()
@@ -547,46 +546,46 @@ Public Class Form1
         PartComboBox4.Items.Clear()
         PartComboBox5.Items.Clear()
 
-        Dim tem As RecordTable.Record
-        Dim snapSake As Integer
-        ' A filter text matching none of these leaves snapSake at its default 0, which behaves
+        Dim piece As RecordTable.Record
+        Dim filterKind As Integer
+        ' A filter text matching none of these leaves filterKind at its default 0, which behaves
         ' like "All".
         Select Case FilterComboBox.Text
             Case "All"
-                snapSake = 0
+                filterKind = 0
             Case "Mouche"
-                snapSake = 1
+                filterKind = 1
             Case "Bleu"
-                snapSake = 2
+                filterKind = 2
             Case "Vert"
-                snapSake = 3
+                filterKind = 3
             Case "Brun"
-                snapSake = 4
+                filterKind = 4
             Case "Rouge"
-                snapSake = 5
+                filterKind = 5
         End Select
-        For Each tem In fillingClasses.Records
-            If tem.Attack = 1 Then
-                ' Defense 6 is excluded even under "All". Attack chooses which of the five combos
+        For Each piece In armures.Records
+            If piece.Slot = 1 Then
+                ' Kind 6 is excluded even under "All". Slot chooses which of the five combos
                 ' receives the name.
-                If (snapSake = tem.Defense Or snapSake = 0) And Not tem.Defense = 6 Then _
-                    PartComboBox1.Items.Add(tem.Name)
+                If (filterKind = piece.Kind Or filterKind = 0) And Not piece.Kind = 6 Then _
+                    PartComboBox1.Items.Add(piece.Name)
             End If
-            If tem.Attack = 2 Then
-                If (snapSake = tem.Defense Or snapSake = 0) And Not tem.Defense = 6 Then _
-                    PartComboBox2.Items.Add(tem.Name)
+            If piece.Slot = 2 Then
+                If (filterKind = piece.Kind Or filterKind = 0) And Not piece.Kind = 6 Then _
+                    PartComboBox2.Items.Add(piece.Name)
             End If
-            If tem.Attack = 3 Then
-                If (snapSake = tem.Defense Or snapSake = 0) And Not tem.Defense = 6 Then _
-                    PartComboBox3.Items.Add(tem.Name)
+            If piece.Slot = 3 Then
+                If (filterKind = piece.Kind Or filterKind = 0) And Not piece.Kind = 6 Then _
+                    PartComboBox3.Items.Add(piece.Name)
             End If
-            If tem.Attack = 4 Then
-                If (snapSake = tem.Defense Or snapSake = 0) And Not tem.Defense = 6 Then _
-                    PartComboBox4.Items.Add(tem.Name)
+            If piece.Slot = 4 Then
+                If (filterKind = piece.Kind Or filterKind = 0) And Not piece.Kind = 6 Then _
+                    PartComboBox4.Items.Add(piece.Name)
             End If
-            If tem.Attack = 5 Then
-                If (snapSake = tem.Defense Or snapSake = 0) And Not tem.Defense = 6 Then _
-                    PartComboBox5.Items.Add(tem.Name)
+            If piece.Slot = 5 Then
+                If (filterKind = piece.Kind Or filterKind = 0) And Not piece.Kind = 6 Then _
+                    PartComboBox5.Items.Add(piece.Name)
             End If
         Next
 
@@ -632,16 +631,16 @@ Public Class Form1
 #Region "setA"
 
     Public Sub setA(ByVal s As String)
-        ' Attack on the found record picks the slot (1 to 5). A record with any other Attack
-        ' writes nothing.
-        Dim qu1 As RecordTable.Record = fillingClasses.FindRecord(s, 1, getProf)
-        If qu1.Attack = 1 Then
+        ' Slot on the found record picks the slot (1 to 5). A record with any other Slot writes
+        ' nothing.
+        Dim piece As RecordTable.Record = armures.FindRecord(s, 1, getProf)
+        If piece.Slot = 1 Then
             ' The Id is written as an Int32 at the slot start (getAddrA1). The dye word sits 6
             ' bytes past it.
-            ProcessTools.WriteInt32(getAddrA1, qu1.Id)
+            ProcessTools.WriteInt32(getAddrA1, piece.Id)
             ' The Level goes in the byte just before the dye word, and accDisp reads it back from
             ' there.
-            ProcessTools.WriteInt8(getAddr1 - 1, qu1.Level)
+            ProcessTools.WriteInt8(getAddr1 - 1, piece.Level)
             ' A zero dye word is seeded to 5 in its low byte, so &H0000 becomes &H0005 and the
             ' leftmost cell shows 5. This is needed because accDisp skips a slot whose dye word is
             ' 0.
@@ -651,32 +650,32 @@ Public Class Form1
 
             ' \\\\\\\\\ set type then color /////////
         End If
-        If qu1.Attack = 2 Then
-            ProcessTools.WriteInt32(getAddrA2, qu1.Id)
-            ProcessTools.WriteInt8(getAddr2 - 1, qu1.Level)
+        If piece.Slot = 2 Then
+            ProcessTools.WriteInt32(getAddrA2, piece.Id)
+            ProcessTools.WriteInt8(getAddr2 - 1, piece.Level)
             If ProcessTools.ReadInt16(getAddr2) = 0 Then _
                 ProcessTools.WriteInt8(getAddr2, 5)
             accDisp(2)
         End If
 
-        If qu1.Attack = 3 Then
-            ProcessTools.WriteInt32(getAddrA3, qu1.Id)
-            ProcessTools.WriteInt8(getAddr3 - 1, qu1.Level)
+        If piece.Slot = 3 Then
+            ProcessTools.WriteInt32(getAddrA3, piece.Id)
+            ProcessTools.WriteInt8(getAddr3 - 1, piece.Level)
             If ProcessTools.ReadInt16(getAddr3) = 0 Then _
                 ProcessTools.WriteInt8(getAddr3, 5)
             accDisp(3)
         End If
 
-        If qu1.Attack = 4 Then
-            ProcessTools.WriteInt32(getAddrA4, qu1.Id)
-            ProcessTools.WriteInt8(getAddr4 - 1, qu1.Level)
+        If piece.Slot = 4 Then
+            ProcessTools.WriteInt32(getAddrA4, piece.Id)
+            ProcessTools.WriteInt8(getAddr4 - 1, piece.Level)
             If ProcessTools.ReadInt16(getAddr4) = 0 Then _
                 ProcessTools.WriteInt8(getAddr4, 5)
             accDisp(4)
         End If
-        If qu1.Attack = 5 Then
-            ProcessTools.WriteInt32(getAddrA5, qu1.Id)
-            ProcessTools.WriteInt8(getAddr5 - 1, qu1.Level)
+        If piece.Slot = 5 Then
+            ProcessTools.WriteInt32(getAddrA5, piece.Id)
+            ProcessTools.WriteInt8(getAddr5 - 1, piece.Level)
             If ProcessTools.ReadInt16(getAddr5) = 0 Then _
                 ProcessTools.WriteInt8(getAddr5, 5)
             accDisp(5)
@@ -690,14 +689,14 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Setting the text before loadListArm makes the first listing unfiltered.
         FilterComboBox.Text = "All"
-        fillingClasses = New RecordTable
-        fillingClasses.LoadProfession(getProf)
+        armures = New RecordTable
+        armures.LoadProfession(getProf)
         ' Reserves a 1000-byte block in the game process. Its address must reach Layout before
         ' Install, and Form1_Disposed frees it.
         targetAddr = ProcessTools.AllocMem(0, 1000)
-        plop = New Layout(targetAddr)
+        display = New Layout(targetAddr)
         loadListArm()
-        plop.Install()
+        display.Install()
     End Sub
 
     Private Sub Form1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
@@ -710,31 +709,31 @@ Public Class Form1
 
 #Region "select"
 
-    Private Sub cb1(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox3.SelectedIndexChanged
+    Private Sub PartComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox3.SelectedIndexChanged
         setA(sender.Text)
     End Sub
 
-    Private Sub cb2(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox5.SelectedIndexChanged
+    Private Sub PartComboBox5_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox5.SelectedIndexChanged
         setA(sender.Text)
     End Sub
 
-    Private Sub cb3(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox4.SelectedIndexChanged
+    Private Sub PartComboBox4_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox4.SelectedIndexChanged
         setA(sender.Text)
     End Sub
 
-    Private Sub cb4(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox2.SelectedIndexChanged
+    Private Sub PartComboBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox2.SelectedIndexChanged
         setA(sender.Text)
     End Sub
 
     ''' <summary>
     ''' Slot 1 alone applies the record named "1" first, then the chosen piece.
     ''' </summary>
-    Private Sub cb5(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox1.SelectedIndexChanged
+    Private Sub PartComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PartComboBox1.SelectedIndexChanged
         cleanHead()
         setA(sender.Text)
     End Sub
 
-    Private Sub Cb6(ByVal sender As Object, ByVal e As EventArgs) Handles FilterComboBox.SelectedIndexChanged
+    Private Sub FilterComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FilterComboBox.SelectedIndexChanged
         loadListArm()
     End Sub
 

@@ -22,12 +22,12 @@ Public NotInheritable Class RecordTable
         Public Level As Integer
         Public Hp As Integer
         Public Mp As Integer
-        Public Attack As Integer
-        Public Defense As Integer
+        Public Slot As Integer
+        Public Kind As Integer
     End Structure
 
     ''' <summary>
-    ''' The data file beside the exe: one record a line, "profession;Id;Level;Attack;Defense;Name".
+    ''' The data file beside the exe: one record a line, "profession;Id;Level;Slot;Kind;Name".
     ''' </summary>
     Const fileName As String = "Armures.txt"
 
@@ -42,8 +42,8 @@ Public NotInheritable Class RecordTable
                 Dim r As New Record
                 r.Id = CInt(f(1))
                 r.Level = CInt(f(2))
-                r.Attack = CInt(f(3))
-                r.Defense = CInt(f(4))
+                r.Slot = CInt(f(3))
+                r.Kind = CInt(f(4))
                 r.Name = f(5)
                 list.Add(r)
             End If
@@ -60,7 +60,7 @@ Public NotInheritable Class RecordTable
 
     ''' <summary>
     ''' The occurrence-th record (1 for the first) of profession prof named name, or an empty Record
-    ''' (Attack 0) when there is none.
+    ''' (Slot 0) when there is none.
     ''' </summary>
     Public Function FindRecord(ByVal name As String, ByVal occurrence As Integer, ByVal prof As Integer) As Record
         For Each r As Record In ReadProfession(prof)
