@@ -210,7 +210,7 @@ Public Class Form1
     End Function
 
     Function getMyIA_Addr() As Integer
-        getMyIA_Addr = ProcessTools.ReadInt32(ProcessTools.ReadInt32(getMyA_Addr() + 252))  '0+36+(16*4)=100
+        getMyIA_Addr = ProcessTools.ReadInt32(ProcessTools.ReadInt32(getMyA_Addr() + 252))
     End Function
 
     ''' <summary>
@@ -402,9 +402,7 @@ Public Class Form1
     ''' tabColor(0)=4, (1)=3, (2)=2 and (3)=1.
     ''' </summary>
     Function set1color(ByVal c As Integer) As Integer
-        Dim tabColor() As Byte
-        ' ReDim Preserve on an unset array creates four elements, indices 0 to 3.
-        ReDim Preserve tabColor(3)
+        Dim tabColor(3) As Byte
         tabColor(3) = (c And &HF000) >> 12
         tabColor(2) = (c And &HF00) >> 8
         tabColor(1) = (c And &HF0) >> 4
@@ -419,8 +417,7 @@ Public Class Form1
     End Function
 
     Function set2color(ByVal c As Integer) As Integer
-        Dim tabColor() As Byte
-        ReDim Preserve tabColor(3)
+        Dim tabColor(3) As Byte
         tabColor(3) = (c And &HF000) >> 12
         tabColor(2) = (c And &HF00) >> 8
         tabColor(1) = (c And &HF0) >> 4
@@ -440,8 +437,7 @@ Public Class Form1
 #End Region
 
     Function set3color(ByVal c As Integer) As Integer
-        Dim tabColor() As Byte
-        ReDim Preserve tabColor(3)
+        Dim tabColor(3) As Byte
         tabColor(3) = (c And &HF000) >> 12
         tabColor(2) = (c And &HF00) >> 8
         tabColor(1) = (c And &HF0) >> 4
@@ -456,8 +452,7 @@ Public Class Form1
     End Function
 
     Function set4color(ByVal c As Integer) As Integer
-        Dim tabColor() As Byte
-        ReDim Preserve tabColor(3)
+        Dim tabColor(3) As Byte
         tabColor(3) = (c And &HF000) >> 12
         tabColor(2) = (c And &HF00) >> 8
         tabColor(1) = (c And &HF0) >> 4
@@ -472,8 +467,7 @@ Public Class Form1
     End Function
 
     Function set5color(ByVal c As Integer) As Integer
-        Dim tabColor() As Byte
-        ReDim Preserve tabColor(3)
+        Dim tabColor(3) As Byte
         tabColor(3) = (c And &HF000) >> 12
         tabColor(2) = (c And &HF00) >> 8
         tabColor(1) = (c And &HF0) >> 4
