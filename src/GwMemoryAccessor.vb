@@ -36,7 +36,7 @@ Public NotInheritable Class GwMemoryAccessor
         Return My.Forms.Form1.ProcessTools.ReadInt16(offset)
     End Function
 
-    Public Function ReadSignedByte(ByVal offset As Integer) As Integer
+    Public Function ReadByte(ByVal offset As Integer) As Integer
         Return My.Forms.Form1.ProcessTools.ReadInt8(offset)
     End Function
 
@@ -54,8 +54,7 @@ Public NotInheritable Class GwMemoryAccessor
     ''' </summary>
     Public Function ReadIntAdvance(ByRef offset As Integer) As Object
         offset = offset + 4
-        Dim addr As Integer = offset
-        Return My.Forms.Form1.ProcessTools.ReadInt32(addr)
+        Return My.Forms.Form1.ProcessTools.ReadInt32(offset)
     End Function
 
 End Class
